@@ -19,8 +19,8 @@ Module Module1
     Private Function CTL_CODE(ByVal DeviceType As Int32, ByVal Func As _
        Int32, ByVal Method As Int32, ByVal Access As Int32) As Int32
         ' Packs device<<16, access<<14, function<<2, method; HAL, 15, 0, 0 gives &H0101003C.
-        Return CType((((DeviceType) << 16) Or ((Access) << 14) Or _
-        ((Func) << 2) Or (Method)), Int32)
+        Return ((DeviceType) << 16) Or ((Access) << 14) Or _
+        ((Func) << 2) Or (Method)
     End Function
 
     Public Function ReBootCE() As Int32
