@@ -27,15 +27,15 @@ Module Module1
         ' Reboot Pocket PC using KernelIoControl 
         ' Call ReBootCE to reboot your pocket pc 
 
-        Dim nOutBufSize As Int32
+        Dim bytesReturned As Int32
 
         Dim n As Int32
-        ' Both buffers are null with zero size; nOutBufSize only receives the returned byte count.
+        ' Both buffers are null with zero size; bytesReturned only receives the returned byte count.
         n = CTL_CODE(FILE_DEVICE_HAL, 15, METHOD_BUFFERED, FILE_ANY_ACCESS)
 
         ' Control code 15 to Device HAL 
         Return (KernelIoControl(n, System.IntPtr.Zero, 0, System.IntPtr.Zero, _
-          0, nOutBufSize))
+          0, bytesReturned))
 
     End Function
 End Module
