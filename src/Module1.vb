@@ -29,12 +29,12 @@ Module Module1
 
         Dim bytesReturned As Int32
 
-        Dim n As Int32
+        Dim ioControlCode As Int32
         ' Both buffers are null with zero size; bytesReturned only receives the returned byte count.
-        n = CTL_CODE(FILE_DEVICE_HAL, 15, METHOD_BUFFERED, FILE_ANY_ACCESS)
+        ioControlCode = CTL_CODE(FILE_DEVICE_HAL, 15, METHOD_BUFFERED, FILE_ANY_ACCESS)
 
         ' Control code 15 to Device HAL 
-        Return (KernelIoControl(n, System.IntPtr.Zero, 0, System.IntPtr.Zero, _
+        Return (KernelIoControl(ioControlCode, System.IntPtr.Zero, 0, System.IntPtr.Zero, _
           0, bytesReturned))
 
     End Function
